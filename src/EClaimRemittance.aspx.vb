@@ -82,9 +82,9 @@ Public Class EClaimRemittance
     Protected WithEvents form1 As Global.System.Web.UI.HtmlControls.HtmlForm
 
     Dim classObject As New ClassDbFunctions
-    Private oldebcon As New OleDbConnection
+    Private oldebcon As OleDbConnection
     Private trans As OleDbTransaction
-    Private scrcon As New OleDbCommand
+    Private scrcon As OleDbCommand
     Private ssql, erstring As String
     Dim dhalogin As String
     Dim dhapass As String
@@ -140,7 +140,7 @@ Public Class EClaimRemittance
     Dim sPharmacyLoginPassword As String = ""
     Dim seAuthLink As String = ""
 
-    Dim adpBill As New OleDbDataAdapter
+    Dim adpBill As OleDbDataAdapter
     Dim Transervice As New Dhaservice.ValidateTransactions
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
@@ -733,8 +733,6 @@ Public Class EClaimRemittance
                     Transdte = CDate(TransactionDates)
                 End If
             End If
-            adpbills = New OleDbDataAdapter
-
             Try
                 Dim Insval As New Cylaza.Mediware.CAS.Core.EclaimRemitanceLoadxmlDto
                 Insval.RecordCount = RecordCount
@@ -761,7 +759,7 @@ Public Class EClaimRemittance
                     RunScript("ShowError('Warning','" & erstring & "');", False)
                 End If
             Finally
-                oldebcon.Close()
+                oldebcon?.Close()
             End Try
             If rdbdirect.Checked = True Then
                 sDHALoginName = Session("Dhaloginname")

@@ -9,6 +9,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class insurance_eclaimremittance_aspx
         Inherits Global.EClaimRemittance
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -2364,8 +2365,8 @@ Namespace ASP
         End Sub
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control198() As AsyncPostBackTrigger
-            Dim trigger As AsyncPostBackTrigger = New AsyncPostBackTrigger()
+        Private Function __BuildControl__control198() As PostBackTrigger
+            Dim trigger As PostBackTrigger = New PostBackTrigger()
             trigger.ControlID = "cmdProcess"
             Return trigger
         End Function

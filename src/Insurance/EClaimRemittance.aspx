@@ -418,7 +418,7 @@
                     <input type="hidden" id="hdnHocDecimal" runat="server" />
                 </ContentTemplate>
                 <Triggers>
-                    <asp:AsyncPostBackTrigger ControlID="cmdProcess"></asp:AsyncPostBackTrigger>
+                    <asp:PostBackTrigger ControlID="cmdProcess" />
                     <asp:PostBackTrigger ControlID="btnExcel" />
                 </Triggers>
             </asp:UpdatePanel>
