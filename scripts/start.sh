@@ -11,14 +11,14 @@ if ! command -v fastcgi-mono-server4 >/dev/null || ! command -v nginx >/dev/null
     DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-runtime mono-fastcgi-server4 nginx postgresql >/dev/null
 fi
 (cd "$root/src" && npm ci --no-audit --no-fund --silent)
-dotnet build "$root/src/App.vbproj" -nologo -v quiet -clp:ErrorsOnly
+dotnet build "$root/src/App.vbproj" -nologo -v quiet -clp:"ErrorsOnly;NoSummary"
 
 # PostgreSQL: the cluster of Debian's package, a role and database "eclaim", the schema.
 cluster=$(pg_lsclusters -h | awk 'NR==1 {print $1" "$2}')
 pg_ctlcluster $cluster start 2>/dev/null || true
 su postgres -c "psql -q -tc \"SELECT 1 FROM pg_roles WHERE rolname = 'eclaim'\" | grep -q 1 || psql -q -c \"CREATE ROLE eclaim LOGIN PASSWORD 'eclaim'\""
 su postgres -c "psql -q -tc \"SELECT 1 FROM pg_database WHERE datname = 'eclaim'\" | grep -q 1 || createdb -O eclaim eclaim"
-PGPASSWORD=eclaim psql -q -h 127.0.0.1 -U eclaim eclaim -v ON_ERROR_STOP=1 -f "$root/db/schema.sql" >/dev/null
+PGOPTIONS=--client-min-messages=warning PGPASSWORD=eclaim psql -q -h 127.0.0.1 -U eclaim eclaim -v ON_ERROR_STOP=1 -f "$root/db/schema.sql" >/dev/null
 
 # The folders the page and the stand-ins write to; the exchange's mailboxes for the logins of the e-claim settings.
 mkdir -p "$run/nginx" "$root/src/Insurance/ReportFolder/RAFiles" "$root/src/Insurance/ReportFolder/PharmacyRAFiles"

@@ -2442,6 +2442,21 @@ Namespace ASP
             Me.AddWrappedFileDependencies(insurance_eclaimremittance_aspx.__fileDependencies)
         End Sub
 
+        ' Mono's CssStyleCollection keeps the inline style parsed from the markup after the view state has loaded
+        ' another one into the attribute, so Style("display") = ... is lost: parse each control's style again.
+        Protected Overrides Sub OnPreLoad(ByVal e As EventArgs)
+            MyBase.OnPreLoad(e)
+            Dim controls As New Stack(Of Control)({Me})
+            While controls.Count > 0
+                Dim ctrl As Control = controls.Pop()
+                Dim attributes As AttributeCollection = If(TryCast(ctrl, HtmlControl)?.Attributes, TryCast(ctrl, WebControl)?.Attributes)
+                If attributes IsNot Nothing AndAlso attributes("style") IsNot Nothing Then attributes.CssStyle.Value = attributes("style")
+                For Each child As Control In ctrl.Controls
+                    controls.Push(child)
+                Next
+            End While
+        End Sub
+
         <DebuggerNonUserCode()>
         Public Overrides Function GetTypeHashCode() As Integer
             Return 1524414757
