@@ -61,9 +61,13 @@ Public Class Browser
         Return If(found.Success, WebUtility.HtmlDecode(found.Groups(1).Value), Nothing)
     End Function
 
-    ' A full postback raised by target, with the form's fields changed by changes and, if given, a file chosen.
+    ' A postback raised by target, with the form's fields changed by changes and, if given, a file chosen: a full one
+    ' when the page names target among its full postback controls (the UpdatePanel's PostBackTriggers), else an
+    ' async one, which carries no file.
     Public Function PostBack(ByVal target As String, Optional ByVal changes As Dictionary(Of String, String) = Nothing,
                              Optional ByVal fileField As String = Nothing, Optional ByVal fileName As String = "", Optional ByVal file() As Byte = Nothing) As String
+        Dim full As Match = Regex.Match(Form, "_updateControls\(\[[^\]]*\], \[[^\]]*\], \[([^\]]*)\]")
+        If Not full.Groups(1).Value.Replace("'", "").Split(","c).Contains(target) Then Return AsyncPostBack(target, changes)
         Dim values As Dictionary(Of String, String) = Prepare(target, changes)
         Dim boundary As String = "----TestBoundary" & DateTime.Now.Ticks
         Dim content As New MemoryStream()
@@ -83,7 +87,7 @@ Public Class Browser
     End Function
 
     ' An async postback of UpdatePanel1 raised by target, as the ScriptManager sends it; its answer updates the form.
-    Public Function AsyncPostBack(ByVal target As String, Optional ByVal changes As Dictionary(Of String, String) = Nothing) As String
+    Private Function AsyncPostBack(ByVal target As String, Optional ByVal changes As Dictionary(Of String, String) = Nothing) As String
         Dim values As Dictionary(Of String, String) = Prepare(target, changes)
         values("ScriptManager1") = "UpdatePanel1|" & target
         values("__ASYNCPOST") = "true"
