@@ -4,6 +4,7 @@
 ' the file "password" and the remittance advice XML files waiting to be downloaded; a file marked downloaded is
 ' moved into its "downloaded" subfolder. A file's FileID is its name without ".xml".
 Imports System.Configuration
+Imports System.IO
 Imports System.Xml
 
 Namespace Dhaservice

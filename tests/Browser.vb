@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Net
 Imports System.Text
 Imports System.Text.RegularExpressions

@@ -1,3 +1,4 @@
+Imports System.IO
 Imports Npgsql
 
 ' The tests' data: the schema loaded afresh, empty exchange mailboxes and report folders, and remittance advices.

@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Text
 
 ' A test for each job of the page, through the running site, as a browser uses it.
