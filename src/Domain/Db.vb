@@ -35,8 +35,8 @@ Namespace Cylaza.Mediware.CAS.Domain
             End Using
         End Function
 
-        ' The hospital of the installation: with several hospitals (multi "Y") the one with code hoCode, else the only one.
-        Friend Const HospitalFilter As String = "(@p0 <> 'Y' OR hoc_code = @p1)"
+        ' The row of the installation's hospital: with several hospitals (@p0 = "Y") the one with code @p1, else the only one.
+        Friend Const HospitalRow As String = " FROM hospital WHERE (@p0 <> 'Y' OR hoc_code = @p1) ORDER BY hoc_code LIMIT 1"
 
     End Module
 

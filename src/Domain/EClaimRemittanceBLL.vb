@@ -11,12 +11,12 @@ Namespace Cylaza.Mediware.CAS.Domain
 
         ' The hospital's heading: HOC_NAME, head1, hoc_phone.
         Public Function GetHospitalAddr(ByVal multi As String, ByVal hoCode As String) As DataTable
-            Return Db.Query("SELECT hoc_name AS ""HOC_NAME"", head1, hoc_phone FROM hospital WHERE " & Db.HospitalFilter & " ORDER BY hoc_code LIMIT 1", multi, hoCode)
+            Return Db.Query("SELECT hoc_name AS ""HOC_NAME"", head1, hoc_phone" & Db.HospitalRow, multi, hoCode)
         End Function
 
         ' The hospital's sender ids: HOC_senderid, HOC_OSSENDERID.
         Public Function Gethossenderid(ByVal multi As String, ByVal hoCode As String) As DataTable
-            Return Db.Query("SELECT hoc_senderid AS ""HOC_senderid"", hoc_ossenderid AS ""HOC_OSSENDERID"" FROM hospital WHERE " & Db.HospitalFilter & " ORDER BY hoc_code LIMIT 1", multi, hoCode)
+            Return Db.Query("SELECT hoc_senderid AS ""HOC_senderid"", hoc_ossenderid AS ""HOC_OSSENDERID""" & Db.HospitalRow, multi, hoCode)
         End Function
 
         Public Function GetUsername(ByVal userCode As String) As String
@@ -26,7 +26,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         ' Stores the remittance advice dto.XMLDoc under a new remittance number, a line per claim activity tied to
         ' the hospital's bill for the claim. Returns "" when it is stored, else the message to show.
         Public Function LoadXMLfile(ByVal dto As EclaimRemitanceLoadxmlDto, ByRef erstring As String) As String
-            Dim hospital As String = Db.Scalar("SELECT hoc_code FROM hospital WHERE " & Db.HospitalFilter & " ORDER BY hoc_code LIMIT 1", dto.hosmulti, dto.MHcode)
+            Dim hospital As String = Db.Scalar("SELECT hoc_code" & Db.HospitalRow, dto.hosmulti, dto.MHcode)
             Using con As NpgsqlConnection = Db.Connect(), trans As NpgsqlTransaction = con.BeginTransaction()
                 Dim newNo As Long = Db.Command(con, "INSERT INTO remittance (file_id, filename, sender_id, trans_date, rec_count, user_code, hoc_code) " &
                     "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6) RETURNING rem_no",

@@ -8,7 +8,7 @@ Namespace Cylaza.Mediware.CAS.Domain
 
         ' The settings of the signed-in user's hospital.
         Public Function GetHospitalSettings() As HospitalSettings
-            Dim table As DataTable = Db.Query("SELECT hoc_decimal FROM hospital WHERE " & Db.HospitalFilter & " ORDER BY hoc_code LIMIT 1",
+            Dim table As DataTable = Db.Query("SELECT hoc_decimal" & Db.HospitalRow,
                                               (New EClaimBLL).GetMultihosp(), Trim(HttpContext.Current.Session("HoCode")))
             Return New HospitalSettings With {.HospitalDecimal = table.Rows(0)("hoc_decimal")}
         End Function
