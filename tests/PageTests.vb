@@ -24,6 +24,13 @@ Public Class PageTests
         Check(browser.Form.Contains("id=""rdbdirect"" type=""radio"" name=""remit"" value=""rdbdirect"" checked=""checked"""), "Direct Download is selected")
         Same("2", browser.Fields()("hdnHocDecimal"), "the hospital's decimals are loaded")
         Same("display:none;", browser.Style("divUpload").Replace(" ", ""), "the upload panel is hidden")
+
+        ' A postback after the session has ended answers the redirect to sign-in and none of the page (each time: Mono's fault comes and goes).
+        For i As Integer = 1 To 6
+            Dim expired As New Browser() With {.Form = browser.Form}
+            expired.PostBack("CmdProcess")
+            Check(expired.Location.StartsWith("/Login.aspx?ReturnUrl=") AndAlso Not expired.Body.Contains("__VIEWSTATE"), "an ended session answers only the redirect")
+        Next
     End Sub
 
     Public Sub DirectSearchListsEachMailboxAndShowsExchangeErrors()
@@ -183,8 +190,12 @@ Public Class PageTests
         Dim sheet As String = browser.PostBack("btnExcel")
         Same("application/vnd.ms-excel", browser.ContentType, "a spreadsheet")
         For Each part In {"<b>City General Hospital</b><br />PO Box 100, Dubai<br />+971 4 000 0000", "Rem_no  : 1<", "File name  : RA-1.xml<",
-                          "Transaction Date  : 01/12/2026<", "No.of Claims  : 1<", ">99213</td>", ">200.00</td>", "Printed User  : Administrator<"}
+                          "Transaction Date  : 01/12/2026<", "No.of Claims  : 1<", ">99213</td>", ">200.00</td>"}
             Check(sheet.Contains(part), "the sheet holds " & part)
+        Next
+        For i As Integer = 1 To 4
+            Check(sheet.EndsWith("Printed User  : Administrator</span>"), "the sheet ends with its Printed User line")
+            sheet = browser.PostBack("btnExcel")
         Next
     End Sub
 

@@ -16,6 +16,8 @@ Public Class GenFunction
     Public Sub AddToLogFile(ByVal message As String, ByVal ex As Exception)
         Dim logFile As String = Path.Combine(HttpRuntime.AppDomainAppPath, ConfigurationManager.AppSettings("ErrorLogFile"))
         File.AppendAllText(logFile, DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & message & Environment.NewLine & Convert.ToString(ex) & Environment.NewLine)
+        ' Mono at times does not raise the ThreadAbortException of Response.End or Redirect again at the end of the catch.
+        If TypeOf ex Is Threading.ThreadAbortException Then Throw ex
     End Sub
 
     ' Registers the script with the page's ScriptManager, inside $(document).ready when addScriptTag is True.
