@@ -427,7 +427,7 @@ Public Class EClaimRemittance
                 lblClaimCount.Text = dttremi.Rows(0)("REC_COUNT")
                 lblRemittanceNo.Text = nRemitanceNo
                 drow = dttremi.NewRow()
-                drow("Denialdesc") = "<b>Total</b>"
+                drow("Denialdesc") = "Total"
                 drow("Netamount") = dttremi.Compute("SUM(NETAMOUNT)", "")
                 drow("Copay") = dttremi.Compute("sum(Copay)", "")
                 drow("Rej") = dttremi.Compute("sum(Rej)", "")

@@ -106,7 +106,7 @@ Public Class PageTests
         Dim rows As List(Of String) = browser.Rows("DgDetail")
         Same("1|OP|B-101|01/11/2026|PAY-1|99213|MNEC-003|Service is not clinically indicated based on good clinical practice|150.00|100.00|50.00", rows(0), "the first line")
         Same("2|OP|B-101|01/11/2026|PAY-1|85025|||50.00|50.00|0.00", rows(1), "the second line")
-        Same("|||||||<b>Total</b>|200.00|150.00|50.00", rows(2), "the Total row")
+        Same("|||||||Total|200.00|150.00|50.00", rows(2), "the Total row")
         Check(browser.Form.Contains(">upload.xml</span>") AndAlso browser.Form.Contains(">10/12/2026</span>"), "the remittance's file name and date")
     End Sub
 
@@ -175,7 +175,7 @@ Public Class PageTests
         browser.PostBack("btnSubSearch", Values("txtSubFrom", "01/12/2026", "txtSubTo", "31/12/2026"))
         browser.PostBack("dgremi$ctl02$lbBillno")
         Same("1|IP|B-102|02/11/2026|PAY-2|A1|CODE-010|Activity/diagnosis inconsistent with clinician specialty|80.50|0.00|80.50," &
-             "2|PH|B-103|03/11/2026|PAY-3|A2|||20.00|20.00|0.00,|||||||<b>Total</b>|100.50|20.00|80.50", String.Join(",", browser.Rows("DgDetail")), "its lines and totals")
+             "2|PH|B-103|03/11/2026|PAY-3|A2|||20.00|20.00|0.00,|||||||Total|100.50|20.00|80.50", String.Join(",", browser.Rows("DgDetail")), "its lines and totals")
         Check(browser.Form.Contains("id=""lblRemittanceNo"">2</span>") AndAlso browser.Form.Contains("id=""lblClaimCount"">2</span>"), "its number and claim count")
         Same("display:block;", browser.Style("DgRemitaDetail").Replace(" ", ""), "the details show")
         browser.PostBack("btnClose")
@@ -190,7 +190,7 @@ Public Class PageTests
         Dim sheet As String = browser.PostBack("btnExcel")
         Same("application/vnd.ms-excel", browser.ContentType, "a spreadsheet")
         For Each part In {"<b>City General Hospital</b><br />PO Box 100, Dubai<br />+971 4 000 0000", "Rem_no  : 1<", "File name  : RA-1.xml<",
-                          "Transaction Date  : 01/12/2026<", "No.of Claims  : 1<", ">99213</td>", ">200.00</td>"}
+                          "Transaction Date  : 01/12/2026<", "No.of Claims  : 1<", ">99213</td>", ">Total</span>", ">200.00</td>"}
             Check(sheet.Contains(part), "the sheet holds " & part)
         Next
         For i As Integer = 1 To 4
