@@ -858,7 +858,7 @@ Public Class EClaimRemittance
                     Exit Sub
                 End If
                 If Not IsNothing(FileBytes) Then
-                    XMLData = System.Text.Encoding.ASCII.GetString(FileBytes)
+                    XMLData = System.Text.Encoding.UTF8.GetString(FileBytes)
                     Dim arrstring() As String = Split(XMLData, "<")
                     Dim srXml As String = arrstring(0)
                     If XMLData.StartsWith(srXml) Then
@@ -942,7 +942,7 @@ Public Class EClaimRemittance
                         Exit Sub
                     End If
                     If Not IsNothing(FileBytes) Then
-                        XMLData = System.Text.Encoding.ASCII.GetString(FileBytes)
+                        XMLData = System.Text.Encoding.UTF8.GetString(FileBytes)
                         Dim arrstring() As String = Split(XMLData, "<")
                         Dim srXml As String = arrstring(0)
                         If XMLData.StartsWith(srXml) Then
