@@ -787,9 +787,9 @@ Public Class EClaimRemittance
                 End If
                 Dim raFileName As String = Path.GetFileName(StrRAFilename)
                 If Chkpharmacy.Checked = True Then
-                    File.AppendAllText(RApath & "PharmacyRAFiles\" & raFileName, filePath)
+                    File.WriteAllText(RApath & "PharmacyRAFiles\" & raFileName, filePath)
                 Else
-                    File.AppendAllText(RApath & "RAFiles\" & raFileName, filePath)
+                    File.WriteAllText(RApath & "RAFiles\" & raFileName, filePath)
                 End If
             End If
             If rdbmanageprocess.Checked = True Then
