@@ -782,7 +782,7 @@ Public Class EClaimRemittance
 
                 End Try
                 If returnValue <> 0 Then
-                    RunScript("ShowError('Warning','" & erstring & "');", False)
+                    RunScript("ShowError('Warning','" & errorMessage & "');", False)
                     Exit Sub
                 End If
                 Dim raFileName As String = Path.GetFileName(StrRAFilename)
