@@ -358,7 +358,7 @@ Public Class EClaimRemittance
                     ToDateDB = CDate(Todate)
                 End If
             End If
-            If FromDateDB > ToDateDB Then
+            If Todate <> "" AndAlso FromDateDB > ToDateDB Then
                 RunScript("ShowError('Warning','From date cannot be greater than to date');", True)
                 Exit Sub
             End If
