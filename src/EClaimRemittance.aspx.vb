@@ -203,6 +203,9 @@ Public Class EClaimRemittance
             Else
                 If FileUpload.FileName.ToUpper.Contains(".XML") Then
                     ufile = Server.MapPath(".") & "\ReportFolder\" & Path.GetFileName(FileUpload.FileName)
+                Else
+                    RunScript("ShowError('Warning','Please select XML file');")
+                    Exit Sub
                 End If
             End If
             If File.Exists(ufile) = True Then
