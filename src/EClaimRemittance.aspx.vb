@@ -226,8 +226,8 @@ Public Class EClaimRemittance
         End If
         ScriptManager.RegisterClientScriptBlock(Page, Me.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss") & Rnd(1500), Script, True)
     End Sub
-    Public Function setalert(ByVal [control] As String) As Boolean
-        ScriptManager.RegisterClientScriptBlock(Page, [Page].[GetType](), "setalert", "<script language='javascript'>alert('" + [control] + "');<" & "/" & "script>", False)
+    Public Function setalert(ByVal message As String) As Boolean
+        ScriptManager.RegisterClientScriptBlock(Page, Page.GetType(), "setalert", "<script language='javascript'>alert('" + message + "');<" & "/" & "script>", False)
         Return True
 
     End Function
