@@ -674,7 +674,7 @@ Public Class EClaimRemittance
         Dim objEclaim As New EClaimBLL
         Dim ObjRemit As New EClaimRemittanceBLL
         Dim adpbills As OleDbDataAdapter
-        Dim hossender As String
+        Dim hosfilename As String
         Dim btndisable As String
         Dim RApath As String
         RApath = ""
@@ -719,11 +719,11 @@ Public Class EClaimRemittance
 
 
                 txtFileName.Text = FileUpload.FileName
-                hossender = txtFileName.Text
+                hosfilename = txtFileName.Text
                 StrRAFilename = txtFileName.Text
 
             Else
-                hossender = strfilename
+                hosfilename = strfilename
             End If
             TransactionDates = TransactionDate.Substring(0, 10)
             If TransactionDates <> "" Then
@@ -741,7 +741,7 @@ Public Class EClaimRemittance
                 Insval.RecordCount = RecordCount
                 Insval.Ttansdate = TransactionDate
                 Insval.SenderID = Trim(senderid)
-                Insval.txtfilename = Trim(hossender)
+                Insval.txtfilename = Trim(hosfilename)
                 Insval.txtsenderID = Trim(txtSenderid.Text)
                 Insval.UserID = Session("UserCode")
                 Insval.XMLDoc = xmlDoc
