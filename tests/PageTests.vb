@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Text
 
-' A test for each job of the page, through the running site, as a browser uses it.
+' A test for each thing the page does, through the running site, as a browser uses it.
 Public Class PageTests
 
     Private Shared Function Values(ByVal ParamArray pairs() As String) As Dictionary(Of String, String)

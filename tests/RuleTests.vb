@@ -2,7 +2,7 @@ Imports System.Xml
 Imports Cylaza.Mediware.CAS.Core
 Imports Cylaza.Mediware.CAS.Domain
 
-' The rules that the jobs rest on, through the business classes and helpers.
+' The rules that the page rests on, through the business classes and helpers.
 Public Class RuleTests
 
     Private Shared Function Store(ByVal xml As String, ByVal fileName As String, ByRef message As String) As Long
