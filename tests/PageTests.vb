@@ -41,7 +41,7 @@ Public Class PageTests
         browser.SignIn()
         browser.PostBack("Searchbtn")
         Same("1|RA-1|RA-1.xml|INS001|MF1000|10/12/2026 10:30|1|False|,2|RA-2|RA-2.xml|INS002|MF1000|11/12/2026 09:00|1|False|", String.Join(",", browser.Rows("grdList")), "the DHA login's files")
-                browser.PostBack("Searchbtn", Values("Chkpharmacy", "on"))
+        browser.PostBack("Searchbtn", Values("Chkpharmacy", "on"))
         Same("1|PH-1|PH-1.xml|INS001|MF1000|12/12/2026 08:00|1|False|", String.Join(",", browser.Rows("grdList")), "the pharmacy login's files")
 
         Fixture.Sql("UPDATE eclaim_settings SET paramvalue = 'wrong' WHERE paramid = 'DHALOGINPASSWORD'")
